@@ -12,7 +12,7 @@ export PORT=${PORT:-8080} FASTCGI_PORT=${FASTCGI_PORT:-9080}
 install() {
   local need=()
   for pkg in mono-fastcgi-server4 nginx chromium chromium-driver; do
-    dpkg -s "$pkg" >/dev/null 2>&1 || need+=("$pkg")
+    dpkg-query -W -f='${Status}' "$pkg" 2>/dev/null | grep -q 'install ok installed' || need+=("$pkg")
   done
   if [ ${#need[@]} -gt 0 ]; then
     apt-get update
