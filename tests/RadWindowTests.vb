@@ -5,20 +5,15 @@ Public Class RadWindowTests
         Dim options As New ChromeOptions With {.BinaryLocation = "/usr/bin/chromium"}
         options.AddArguments("--headless=new", "--no-sandbox", "--disable-gpu", "--disable-quic", "--no-first-run",
                              "--disable-background-networking", "--disable-component-update", "--disable-sync",
-                             "--user-data-dir=" & Directory.CreateTempSubdirectory().FullName,
                              "--window-size=1024," & browserHeight)
         Dim driver As New ChromeDriver(ChromeDriverService.CreateDefaultService("/usr/bin", "chromedriver"), options)
         driver.Navigate().GoToUrl(New Uri(BaseUri, "stubs/radwindow.html"))
         ' The stand-in opens the frame at 90% of the browser's height; ResizeWindow sets it in px on document ready.
         Dim deadline = DateTime.Now.AddSeconds(15)
-        While Script(driver, "return document.getElementById('RadWindow1').style.height") = "90%" AndAlso DateTime.Now < deadline
+        While driver.ExecuteScript("return document.getElementById('RadWindow1').style.height") = "90%" AndAlso DateTime.Now < deadline
             Thread.Sleep(100)
         End While
         Return driver
-    End Function
-
-    Private Shared Function Script(driver As ChromeDriver, code As String) As Object
-        Return driver.ExecuteScript(code)
     End Function
 
     Private Const Measure As String =
@@ -30,7 +25,7 @@ Public Class RadWindowTests
     <Fact>
     Public Sub Popup_sizes_itself_to_its_content()
         Using driver = OpenPopup(1600)
-            Dim m = CType(Script(driver, Measure), IList(Of Object))
+            Dim m = CType(driver.ExecuteScript(Measure), IList(Of Object))
             Dim required = CDbl(m(2)) + 75
 
             Assert.True(required <= CDbl(m(0)), "the browser is too short for this case")
@@ -42,7 +37,7 @@ Public Class RadWindowTests
     <Fact>
     Public Sub Popup_taller_than_the_browser_fits_it_and_scrolls()
         Using driver = OpenPopup(500)
-            Dim m = CType(Script(driver, Measure), IList(Of Object))
+            Dim m = CType(driver.ExecuteScript(Measure), IList(Of Object))
             Dim required = CDbl(m(2)) + 75
 
             Assert.True(required > CDbl(m(0)), "the browser is too tall for this case")
@@ -54,14 +49,14 @@ Public Class RadWindowTests
     <Fact>
     Public Sub Close_closes_the_window_without_a_postback()
         Using driver = OpenPopup(1600)
-            Script(driver, "document.getElementById('RadWindow1').contentWindow.notReloaded = true;")
+            driver.ExecuteScript("document.getElementById('RadWindow1').contentWindow.notReloaded = true;")
             driver.SwitchTo().Frame("RadWindow1")
             driver.FindElement(By.Id("Button2")).Click()
             driver.SwitchTo().DefaultContent()
             Thread.Sleep(1000)
 
-            Assert.Equal("none", CStr(Script(driver, "return document.getElementById('RadWindow1').style.display")))
-            Assert.True(CBool(Script(driver, "return document.getElementById('RadWindow1').contentWindow.notReloaded === true")))
+            Assert.Equal("none", CStr(driver.ExecuteScript("return document.getElementById('RadWindow1').style.display")))
+            Assert.True(CBool(driver.ExecuteScript("return document.getElementById('RadWindow1').contentWindow.notReloaded === true")))
         End Using
     End Sub
 
