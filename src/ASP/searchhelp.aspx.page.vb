@@ -568,13 +568,10 @@ Namespace ASP
             Dim closeButton As WebControls.LinkButton
             Dim footer As LiteralControl
             Dim parser As IParserAccessor
-            ' The panel fills its container at 100% in both directions. The height gets its own
-            ' percentage Unit.
-            Dim size As New WebControls.Unit(100.0R, WebControls.UnitType.Percentage)
-            CType(panel, WebControls.WebControl).Width = size
-            size = New WebControls.Unit(100.0R, WebControls.UnitType.Percentage)
-            CType(panel, WebControls.WebControl).Height = size
-            CType(panel, WebControls.WebControl).CssClass = "mainPanel"
+            ' The panel fills its container at 100% in both directions.
+            panel.Width = New WebControls.Unit(100.0R, WebControls.UnitType.Percentage)
+            panel.Height = New WebControls.Unit(100.0R, WebControls.UnitType.Percentage)
+            panel.CssClass = "mainPanel"
             ' These literals hold unbalanced tags and are valid HTML only in this exact order. The
             ' header opens innerPageContainer, paddingContainer and the title div. The body closes
             ' those three and opens popupFooter. The footer literal closes popupFooter.
