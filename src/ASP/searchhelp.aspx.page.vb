@@ -334,24 +334,19 @@ Namespace ASP
             Head1 = head
             head.ID = "Head1"
             Dim link As HtmlLink = __BuildControl__control4()
-            Dim scripts As LiteralControl
-            Dim title As HtmlTitle
-            Dim headLiteral As WebControls.Literal
-            Dim styles As LiteralControl
-            Dim codeBlock As Telerik.Web.UI.RadCodeBlock
             ' Children render in the order they are added. The stylesheet and the jQuery include
             ' come before the code block, whose script calls $ on document ready.
             Dim parser As IParserAccessor = head
             parser.AddParsedSubObject(link)
-            scripts = __BuildControl__control5()
+            Dim scripts As LiteralControl = __BuildControl__control5()
             parser.AddParsedSubObject(scripts)
-            title = __BuildControl__control6()
+            Dim title As HtmlTitle = __BuildControl__control6()
             parser.AddParsedSubObject(title)
-            headLiteral = __BuildControllitHead()
+            Dim headLiteral As WebControls.Literal = __BuildControllitHead()
             parser.AddParsedSubObject(headLiteral)
-            styles = __BuildControl__control7()
+            Dim styles As LiteralControl = __BuildControl__control7()
             parser.AddParsedSubObject(styles)
-            codeBlock = __BuildControlRadCodeBlock2()
+            Dim codeBlock As Telerik.Web.UI.RadCodeBlock = __BuildControlRadCodeBlock2()
             parser.AddParsedSubObject(codeBlock)
             Dim traceData(4) As Object
             traceData(0) = head
@@ -562,12 +557,6 @@ Namespace ASP
             ' Applied before the size and CssClass are set, so those settings win over the skin.
             panel.ApplyStyleSheetSkin(Me)
             panel.ID = "MainPanel"
-            Dim header As LiteralControl
-            Dim icon As WebControls.Image
-            Dim body As LiteralControl
-            Dim closeButton As WebControls.LinkButton
-            Dim footer As LiteralControl
-            Dim parser As IParserAccessor
             ' The panel fills its container at 100% in both directions.
             panel.Width = New WebControls.Unit(100.0R, WebControls.UnitType.Percentage)
             panel.Height = New WebControls.Unit(100.0R, WebControls.UnitType.Percentage)
@@ -575,16 +564,16 @@ Namespace ASP
             ' These literals hold unbalanced tags and are valid HTML only in this exact order. The
             ' header opens innerPageContainer, paddingContainer and the title div. The body closes
             ' those three and opens popupFooter. The footer literal closes popupFooter.
-            header = __BuildControl__control12()
-            parser = panel
+            Dim header As LiteralControl = __BuildControl__control12()
+            Dim parser As IParserAccessor = panel
             parser.AddParsedSubObject(header)
-            icon = __BuildControlImage2()
+            Dim icon As WebControls.Image = __BuildControlImage2()
             parser.AddParsedSubObject(icon)
-            body = __BuildControl__control13()
+            Dim body As LiteralControl = __BuildControl__control13()
             parser.AddParsedSubObject(body)
-            closeButton = __BuildControlButton2()
+            Dim closeButton As WebControls.LinkButton = __BuildControlButton2()
             parser.AddParsedSubObject(closeButton)
-            footer = __BuildControl__control14()
+            Dim footer As LiteralControl = __BuildControl__control14()
             parser.AddParsedSubObject(footer)
             Dim traceData(4) As Object
             traceData(0) = panel
@@ -619,21 +608,17 @@ Namespace ASP
             form1 = form
             form.ID = "form1"
             Dim leading As LiteralControl = __BuildControl__control10()
-            Dim scriptManager As Telerik.Web.UI.RadScriptManager
-            Dim container As LiteralControl
-            Dim panel As Telerik.Web.UI.RadAjaxPanel
-            Dim trailing As LiteralControl
             Dim parser As IParserAccessor = form
             parser.AddParsedSubObject(leading)
-            scriptManager = __BuildControlRadScriptManager1()
+            Dim scriptManager As Telerik.Web.UI.RadScriptManager = __BuildControlRadScriptManager1()
             parser.AddParsedSubObject(scriptManager)
             ' This opens outerPageContainer, and the trailing literal after the panel closes it.
             ' Both must stay on either side of the panel.
-            container = __BuildControl__control11()
+            Dim container As LiteralControl = __BuildControl__control11()
             parser.AddParsedSubObject(container)
-            panel = __BuildControlMainPanel()
+            Dim panel As Telerik.Web.UI.RadAjaxPanel = __BuildControlMainPanel()
             parser.AddParsedSubObject(panel)
-            trailing = __BuildControl__control15()
+            Dim trailing As LiteralControl = __BuildControl__control15()
             parser.AddParsedSubObject(trailing)
             Dim traceData(4) As Object
             traceData(0) = form
@@ -667,24 +652,19 @@ Namespace ASP
             ' control created below.
             InitializeCulture()
             Dim doctype As LiteralControl = __BuildControl__control2()
-            Dim htmlStart As LiteralControl
-            Dim head As HtmlHead
-            Dim bodyStart As LiteralControl
-            Dim form As HtmlForm
-            Dim htmlEnd As LiteralControl
             Dim parser As IParserAccessor = __ctrl
             ' Render order equals insertion order: doctype, html open, head, body open, form, then
             ' the closing tags.
             parser.AddParsedSubObject(doctype)
-            htmlStart = __BuildControl__control3()
+            Dim htmlStart As LiteralControl = __BuildControl__control3()
             parser.AddParsedSubObject(htmlStart)
-            head = __BuildControlHead1()
+            Dim head As HtmlHead = __BuildControlHead1()
             parser.AddParsedSubObject(head)
-            bodyStart = __BuildControl__control9()
+            Dim bodyStart As LiteralControl = __BuildControl__control9()
             parser.AddParsedSubObject(bodyStart)
-            form = __BuildControlform1()
+            Dim form As HtmlForm = __BuildControlform1()
             parser.AddParsedSubObject(form)
-            htmlEnd = __BuildControl__control16()
+            Dim htmlEnd As LiteralControl = __BuildControl__control16()
             parser.AddParsedSubObject(htmlEnd)
         End Sub
 
